@@ -7,6 +7,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Partial Public Class admin_sitelocations_introduction_aspx
         Inherits Global.admin_sitelocations_introduction
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Page type for the Remote Site Administration introduction. It builds the whole control
