@@ -55,7 +55,7 @@ Namespace ASP
         End Property
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control2() As LiteralControl
+        Private Function __BuildControlDocumentStart() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html>" & vbCrLf & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf)
             ' These arguments go to the trace helper unchanged. They do nothing when the helper is
             ' absent.
@@ -98,7 +98,7 @@ Namespace ASP
         End Sub
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control3() As HtmlLink
+        Private Function __BuildControlStylesheetLink() As HtmlLink
             Dim ctrl As New HtmlLink()
             ' HtmlLink resolves "~/" against the application root at render time.
             ctrl.Href = "~/App_Themes/stylesheet-8000.css"
@@ -109,7 +109,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control4() As LiteralControl
+        Private Function __BuildControlScriptIncludes() As LiteralControl
             ' These script paths are emitted exactly as written, unlike the "~/" stylesheet link.
             ' They point at the site root, not the application root.
             Dim ctrl As New LiteralControl(vbCrLf &
@@ -121,7 +121,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control5() As HtmlTitle
+        Private Function __BuildControlTitle() As HtmlTitle
             Dim ctrl As New HtmlTitle()
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 585, 15, False})
             Return ctrl
@@ -138,7 +138,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control6() As LiteralControl
+        Private Function __BuildControlStyles() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf &
                 "    <style type=""text/css"">" & vbCrLf &
                 "        .rdContent:hover {" & vbCrLf &
@@ -266,7 +266,7 @@ Namespace ASP
             Dim ctrl As New HtmlHead("head")
             Head1 = ctrl
             ctrl.ID = "Head1"
-            Dim link As HtmlLink = Me.__BuildControl__control3()
+            Dim link As HtmlLink = Me.__BuildControlStylesheetLink()
             Dim scripts As LiteralControl
             Dim title As HtmlTitle
             Dim headLiteral As WebControls.Literal
@@ -277,13 +277,13 @@ Namespace ASP
             ' inline script comes after the script includes.
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(link)
-            scripts = Me.__BuildControl__control4()
+            scripts = Me.__BuildControlScriptIncludes()
             parser.AddParsedSubObject(scripts)
-            title = Me.__BuildControl__control5()
+            title = Me.__BuildControlTitle()
             parser.AddParsedSubObject(title)
             headLiteral = Me.__BuildControllitHead()
             parser.AddParsedSubObject(headLiteral)
-            styles = Me.__BuildControl__control6()
+            styles = Me.__BuildControlStyles()
             parser.AddParsedSubObject(styles)
             codeBlock = Me.__BuildControlRadCodeBlock1()
             parser.AddParsedSubObject(codeBlock)
@@ -292,14 +292,14 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control7() As LiteralControl
+        Private Function __BuildControlBodyStart() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf & "<body>" & vbCrLf)
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 3283, 10, True})
             Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control8() As LiteralControl
+        Private Function __BuildControlSpacerBeforeStyleSheetManager() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf & "        ")
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 3325, 10, True})
             Return ctrl
@@ -315,7 +315,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control9() As LiteralControl
+        Private Function __BuildControlSpacerBeforeScriptManager() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf & "        ")
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 3438, 10, True})
             Return ctrl
@@ -334,7 +334,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control10() As LiteralControl
+        Private Function __BuildControlSpacerBeforeAjaxManager() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf & "        ")
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 3567, 10, True})
             Return ctrl
@@ -354,14 +354,14 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control11() As LiteralControl
+        Private Function __BuildControlContainerStart() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf & "        <div id=""outerPageContainer"" class=""outerPageContainer"">" & vbCrLf & "            ")
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 3757, 80, True})
             Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control12() As LiteralControl
+        Private Function __BuildControlPanelHeader() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf &
                 "                <div id=""innerPageContainer"" class=""innerPageContainer"" style=""overflow: visible;"">" & vbCrLf &
                 "                    <div id=""paddingContainer"" class=""paddingContainer"">" & vbCrLf &
@@ -384,7 +384,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control13() As LiteralControl
+        Private Function __BuildControlDescription() As LiteralControl
             ' The markup here opens elements that are closed in the literals that follow. Changing
             ' the tags on one side means changing the other side to match.
             Dim ctrl As New LiteralControl("&nbsp;Remote Site Administration Module" & vbCrLf &
@@ -431,7 +431,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control14() As LiteralControl
+        Private Function __BuildControlTrialCaption() As LiteralControl
             Dim ctrl As New LiteralControl("Request Trial")
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 7600, 13, True})
             Return ctrl
@@ -449,7 +449,7 @@ Namespace ASP
             ' so the LinkButton's own postback never starts. No server-side click handler runs for
             ' this button.
             ctrl.OnClientClick = "location.href=RequestPasswordResetTrial(); return false;"
-            Dim caption As LiteralControl = Me.__BuildControl__control14()
+            Dim caption As LiteralControl = Me.__BuildControlTrialCaption()
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(caption)
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 7460, 170, False})
@@ -457,7 +457,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control15() As LiteralControl
+        Private Function __BuildControlPanelFooter() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf &
                 "                        </div>" & vbCrLf &
                 vbCrLf &
@@ -488,23 +488,23 @@ Namespace ASP
             ctrl.Width = New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
             ctrl.Height = New WebControls.Unit(100.0R, WebControls.UnitType.Percentage)
             ctrl.CssClass = "mainPanel"
-            header = Me.__BuildControl__control12()
+            header = Me.__BuildControlPanelHeader()
             parser = ctrl
             parser.AddParsedSubObject(header)
             icon = Me.__BuildControlImage1()
             parser.AddParsedSubObject(icon)
-            body = Me.__BuildControl__control13()
+            body = Me.__BuildControlDescription()
             parser.AddParsedSubObject(body)
             trial = Me.__BuildControlTrialButton()
             parser.AddParsedSubObject(trial)
-            footer = Me.__BuildControl__control15()
+            footer = Me.__BuildControlPanelFooter()
             parser.AddParsedSubObject(footer)
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 3837, 3912, False})
             Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control16() As LiteralControl
+        Private Function __BuildControlContainerEnd() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf & "            " & vbCrLf & "            " & vbCrLf & "        </div>" & vbCrLf & "    ")
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 7749, 50, True})
             Return ctrl
@@ -515,7 +515,7 @@ Namespace ASP
             Dim ctrl As New HtmlForm()
             form1 = ctrl
             ctrl.ID = "form1"
-            Dim lead As LiteralControl = Me.__BuildControl__control8()
+            Dim lead As LiteralControl = Me.__BuildControlSpacerBeforeStyleSheetManager()
             Dim styleSheetManager As Telerik.Web.UI.RadStyleSheetManager
             Dim spacer1 As LiteralControl
             Dim scriptManager As Telerik.Web.UI.RadScriptManager
@@ -528,28 +528,28 @@ Namespace ASP
             parser.AddParsedSubObject(lead)
             styleSheetManager = Me.__BuildControlRadStyleSheetManager1()
             parser.AddParsedSubObject(styleSheetManager)
-            spacer1 = Me.__BuildControl__control9()
+            spacer1 = Me.__BuildControlSpacerBeforeScriptManager()
             parser.AddParsedSubObject(spacer1)
             ' The script manager is added before the AJAX manager and AJAX panel. Controls that
             ' use it must come after it in the tree.
             scriptManager = Me.__BuildControlRadScriptManager1()
             parser.AddParsedSubObject(scriptManager)
-            spacer2 = Me.__BuildControl__control10()
+            spacer2 = Me.__BuildControlSpacerBeforeAjaxManager()
             parser.AddParsedSubObject(spacer2)
             ajaxManager = Me.__BuildControlRadAjaxManager1()
             parser.AddParsedSubObject(ajaxManager)
-            containerStart = Me.__BuildControl__control11()
+            containerStart = Me.__BuildControlContainerStart()
             parser.AddParsedSubObject(containerStart)
             panel = Me.__BuildControlMainPanel()
             parser.AddParsedSubObject(panel)
-            containerEnd = Me.__BuildControl__control16()
+            containerEnd = Me.__BuildControlContainerEnd()
             parser.AddParsedSubObject(containerEnd)
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 3293, 4513, False})
             Return ctrl
         End Function
 
         <DebuggerNonUserCode()>
-        Private Function __BuildControl__control17() As LiteralControl
+        Private Function __BuildControlDocumentEnd() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf & "</body>" & vbCrLf & "</html>")
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 7806, 18, True})
             Return ctrl
@@ -566,7 +566,7 @@ Namespace ASP
             ' The document is added as five pieces: doctype and html opening, head, body opening,
             ' form, and closing tags. The html and body tags are opened and closed in separate
             ' literals.
-            Dim docStart As LiteralControl = Me.__BuildControl__control2()
+            Dim docStart As LiteralControl = Me.__BuildControlDocumentStart()
             Dim head As HtmlHead
             Dim bodyStart As LiteralControl
             Dim form As HtmlForm
@@ -575,11 +575,11 @@ Namespace ASP
             parser.AddParsedSubObject(docStart)
             head = Me.__BuildControlHead1()
             parser.AddParsedSubObject(head)
-            bodyStart = Me.__BuildControl__control7()
+            bodyStart = Me.__BuildControlBodyStart()
             parser.AddParsedSubObject(bodyStart)
             form = Me.__BuildControlform1()
             parser.AddParsedSubObject(form)
-            docEnd = Me.__BuildControl__control17()
+            docEnd = Me.__BuildControlDocumentEnd()
             parser.AddParsedSubObject(docEnd)
         End Sub
 
