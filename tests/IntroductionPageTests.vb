@@ -1,5 +1,5 @@
 ''' <summary>
-''' The introduction page's jobs, run against the site as site.sh serves it at the SITE address.
+''' What the introduction page does, checked against the site as site.sh serves it at the SITE address.
 ''' </summary>
 Public Class IntroductionPageTests
 
